@@ -22,6 +22,7 @@ Public Class Form1
                 End If
             Next loc
             MiniText.Text = "Total Files Imported: " & files.Count
+            CheckToEnable()
         End If
     End Sub
 
