@@ -13,9 +13,9 @@ Public Class Form1
             Dim locs As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
 
             For Each loc As String In locs
-                ' A dropped path with no extension is treated as a folder and searched
-                ' recursively. A path with an extension is added whatever the extension list says.
-                If Path.GetExtension(loc) = Nothing Then
+                ' A dropped path with no extension that is not a file is treated as a folder and
+                ' searched recursively. A file is added whatever the extension list says.
+                If Path.GetExtension(loc) = Nothing And Not File.Exists(loc) Then
                     files.AddRange(GetFiles(loc, extensions))
                 Else
                     files.Add(loc)
@@ -58,10 +58,10 @@ Public Class Form1
         Else
             Dim sr As StreamReader = File.OpenText(dir & "\Extensions.cfg")
             Dim s As String = sr.ReadLine()
-            Do
+            Do Until s = Nothing
                 extensions.Add(s)
                 s = sr.ReadLine()
-            Loop Until s = Nothing
+            Loop
             sr.Close()
         End If
         ' Create a ToolTip object.
@@ -97,13 +97,22 @@ Public Class Form1
         Dim counter As Integer = 0
         MiniText.Text = "WordReplace has started..."
 
-        For Each filePath As String In files
+        ' The run goes through a copy, so files added or removed meanwhile wait for the next run.
+        For Each filePath As String In files.ToArray()
             ' Lets the form repaint and show progress while files are processed on the UI thread.
             My.Application.DoEvents()
             counter = counter + 1
             ProgressBar.Value = counter
             Try
-                Dim str As String = File.ReadAllText(filePath)
+                ' A file that is not valid UTF-8 is read, and written back, in the ANSI code page.
+                Dim encoding As System.Text.Encoding = New System.Text.UTF8Encoding(False, True)
+                Dim str As String
+                Try
+                    str = File.ReadAllText(filePath, encoding)
+                Catch ex As System.Text.DecoderFallbackException
+                    encoding = System.Text.Encoding.GetEncoding(Globalization.CultureInfo.CurrentCulture.TextInfo.ANSICodePage)
+                    str = File.ReadAllText(filePath, encoding)
+                End Try
                 MiniText.Text = "Processing... " & counter & " Precent Complete"
 
                 If CheckBox1.CheckState = CheckState.Checked Then
@@ -134,7 +143,7 @@ Public Class Form1
                 End If
 
                 Try
-                    File.WriteAllText(filePath, str)
+                    File.WriteAllText(filePath, str, encoding)
                 Catch ex As Exception
                     MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, "Error on file " & filePath)
                     ' A failed write skips only this file, and the loop goes on to the next one.
@@ -205,7 +214,7 @@ Public Class Form1
     End Sub
 
     Private Function GetFiles(ByVal Directory As String, ByVal Extensions As ArrayList) As ArrayList
-        Dim allfiles As String() = System.IO.Directory.GetFiles(Directory, "*.*", System.IO.SearchOption.AllDirectories)
+        Dim allfiles As String() = System.IO.Directory.GetFiles(Directory, "*.*", System.IO.SearchOption.TopDirectoryOnly)
         Dim final As New ArrayList
         For Each file As String In allfiles
             For Each x As String In Extensions
@@ -216,6 +225,13 @@ Public Class Form1
                     final.Add(file)
                 End If
             Next
+        Next
+        ' Each subfolder is searched on its own, so one that can't be read is skipped alone.
+        For Each subfolder As String In System.IO.Directory.GetDirectories(Directory)
+            Try
+                final.AddRange(GetFiles(subfolder, Extensions))
+            Catch ex As UnauthorizedAccessException
+            End Try
         Next
 
         Return final

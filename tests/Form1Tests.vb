@@ -153,17 +153,25 @@ Public Class Form1Tests
     <Fact>
     Public Sub StartReplacesBacksUpAndSkipsMissingFiles()
         Dim a As String = Make("a.txt", "Go go GO")
-        Dim b As String = Make("b.txt", "go")
+        Dim b As String = Make("b.txt")
+        Dim ansi As Text.Encoding = Text.Encoding.GetEncoding(1252)
+        File.WriteAllText(b, "café go", ansi)
         Dim f As DropForm = Open()
         f.Drop(a, Path.Combine(folder, "missing.txt"), b)
         f.TextBox1.Text = "go"
         f.TextBox2.Text = "gone"
         f.CheckBox1.Checked = True
-        Dim captions As List(Of String) = Answer(AddressOf f.Button1.PerformClick)
+        ' A file dropped while the run waits on a message box is left for the next run.
+        Dim captions As List(Of String) = Answer(AddressOf f.Button1.PerformClick,
+            Sub(m)
+                If m.Text = "Error!" Then f.Drop(Make("c.txt", "go"))
+                m.Close()
+            End Sub)
         Assert.Equal("Error!", captions.First())
         Assert.Equal("Finished!", captions.Last())
         Assert.Equal("Go gone GO", File.ReadAllText(a))
-        Assert.Equal("gone", File.ReadAllText(b))
+        Assert.Equal(ansi.GetBytes("café gone"), File.ReadAllBytes(b))
+        Assert.Equal("go", File.ReadAllText(Path.Combine(folder, "c.txt")))
         Assert.Equal("Go go GO", File.ReadAllText(Path.Combine(folder, "OLDa.txt")))
         File.WriteAllText(a, "Go go GO")
         f.CheckBox2.Checked = False
