@@ -211,7 +211,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub AboutShowsTitleAndVersion()
         Dim f As DropForm = Open()
-        f.AboutToolStripMenuItem1.PerformClick()
+        f.AboutToolStripMenuItem.PerformClick()
         Dim about As AboutBox1 = Application.OpenForms.OfType(Of AboutBox1)().Single()
         forms.Add(about)
         Dim asm As Assembly = GetType(Form1).Assembly
