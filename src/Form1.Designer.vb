@@ -220,7 +220,7 @@ Partial Class Form1
         '
         'PictureBox1
         '
-        Me.PictureBox1.Image = CType(My.Resources.Resources.logo, System.Drawing.Image)
+        Me.PictureBox1.Image = My.Resources.Resources.logo
         Me.PictureBox1.Location = New System.Drawing.Point(15, 29)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(256, 41)

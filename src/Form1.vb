@@ -89,8 +89,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        Dim total As Integer = files.Count
-        ProgressBar.Maximum = total
+        ProgressBar.Maximum = files.Count
         ProgressBar.Value = 0
         ProgressBar.Visible = True
 
